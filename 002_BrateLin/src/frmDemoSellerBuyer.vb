@@ -10,7 +10,7 @@ Public Class frmDemoSellerBuyer
     '*********************************************************************************************
     '************************************* TAKE CARE *********************************************
     'Note: Make up 24 different random bytes to key your triple DES encryption in your main email interface.  You only do this once jsut before you start coding your interface.
-    Public _MyCompanyKey() As Byte = New Byte(23) {} 'Placeholder: fill in your own 24 bytes
+    Public _MyCompanyKey() As Byte = New Byte() {17, 203, 86, 142, 9, 251, 64, 118, 230, 45, 171, 92, 3, 199, 127, 58, 240, 76, 164, 21, 109, 213, 37, 150}
     'Note: Make 8 different random bytes to key your triple DES encryption in your main email interface.  You only do this once jsut before you start coding your interface.
     Public _MyCompanyIV() As Byte = New Byte(7) {} 'Placeholder: fill in your own 8 bytes
     '*********************************************************************************************
