@@ -16,7 +16,7 @@ Public Class KeySellerTests
         Dim main As Form = Program.Start(GetType(frmKeySeller).Assembly, runner)
         Assert.IsType(Of frmKeySeller)(main)
         Assert.Equal("Form1", main.Text)
-        Assert.Equal("Button1", main.Controls.Find("Button1", True)(0).Text)
+        Assert.Equal("Button1", Program.Find(main, "Button1").Text)
         Program.Finish(main, runner)
     End Sub
 

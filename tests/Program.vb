@@ -27,9 +27,11 @@ Friend Module Program
         Assert.True(runner.Join(10000))
     End Sub
 
-    Function Click(ByVal parent As Control, ByVal name As String) As Control
-        Dim c As Control = parent.Controls.Find(name, True)(0)
-        CType(c, Button).PerformClick()
-        Return c
+    Function Find(ByVal parent As Control, ByVal name As String) As Control
+        Return parent.Controls.Find(name, True)(0)
     End Function
+
+    Sub Click(ByVal parent As Control, ByVal name As String)
+        CType(Find(parent, name), Button).PerformClick()
+    End Sub
 End Module
