@@ -21,10 +21,10 @@ Public Class frmDemoSellerBuyer
     Private Sub btnSell_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSell.Click
         Try
             Dim ksell As New KeySeller(_MyCompanyKey, _MyCompanyIV) 'Create a key seller object with our secret company key we developed
-            txtSellKey.Text = ksell.SellKey(txtSellCompanyName.Text, txtSellSerial.Text, txtSellCustomerName.Text, CType(CInt(btnSell.Tag), Key.ProductOrProductFeatureSet))
+            txtSellKey.Text = ksell.SellKey(txtSellCompanyName.Text, txtSellSerial.Text, txtSellCustomerName.Text, CType(btnSell.Tag, Key.ProductOrProductFeatureSet))
             My.Computer.Clipboard.SetText(txtSellKey.Text, TextDataFormat.Text)
             lblSellStatus.Text = "Thank you for purchasing our software, your unlock key has been placed in your computer clipboard, paste it below to activate your copy of the software." & vbCrLf & vbCrLf & "(In real use the key would be emailed)"
-            lblSellFeature.Text = "You just bought a key to unlock this feature or product: " & CType(CInt(btnSell.Tag), Key.ProductOrProductFeatureSet).ToString
+            lblSellFeature.Text = "You just bought a key to unlock this feature or product: " & CType(btnSell.Tag, Key.ProductOrProductFeatureSet).ToString
 
             lblBuyStatus.Text = ""
             lblBuyFeature.Text = ""
@@ -66,6 +66,6 @@ Public Class frmDemoSellerBuyer
 
     Private Sub frmDemoSellerBuyer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         btnSell.Tag = Key.ProductOrProductFeatureSet.FraudReports
-        btnSell.Text = "Buy a key for: " & CType(CInt(btnSell.Tag), Key.ProductOrProductFeatureSet).ToString
+        btnSell.Text = "Buy a key for: " & CType(btnSell.Tag, Key.ProductOrProductFeatureSet).ToString
     End Sub
 End Class
