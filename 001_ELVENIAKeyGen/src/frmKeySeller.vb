@@ -22,8 +22,8 @@ Public Class frmKeySeller
         Dim mykey As String = SellKey("My company name", "My customers' name", ELVENIAFeatures.PaidFullVersion)
 
         'Now we know the customer has bought a full unlock key; just check it:
-        Dim strFeatures As ELVENIAFeatures
-        strFeatures = BuyKey("My company name", "My customers' name", mykey)
+        Dim features As ELVENIAFeatures
+        features = BuyKey("My company name", "My customers' name", mykey)
     End Sub
 
     Public Function SellKey(ByVal parmSellersName As String, ByVal parmBuyersName As String, ByVal parmFeatures As ELVENIAFeatures) As String
