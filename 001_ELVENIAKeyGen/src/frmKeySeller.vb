@@ -41,7 +41,6 @@ Public Class frmKeySeller
         hashString = hashString.ToLower().Trim().Replace(" ", "")
         Dim bytKeyMD5() As Byte = (md5ed.ComputeHash(System.Text.Encoding.Default.GetBytes(hashString)))
 
-        Dim tdes As New System.Security.Cryptography.TripleDESCryptoServiceProvider
         Dim bytEncryptedID() As Byte = Encrypt(CInt(parmFeatures), Me._Key, Me._IV)
 
         'Save the Hash and the Encrypted registration key in the same string:
