@@ -1,5 +1,4 @@
 Imports System.Security.Cryptography
-Imports System.Text.RegularExpressions
 Imports System.Threading
 Imports System.Windows.Forms
 Imports ELVENIAKeyGen
